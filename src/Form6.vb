@@ -949,7 +949,7 @@ ZaoCi:      If ProgressBar1.Value < ProgressBar1.Maximum Then ProgressBar1.Value
     ''' The settings database db.mdb sits next to the executable and is opened through Jet 4.0.
     ''' </summary>
     Public Function DB_CnStr() As String '数据库CONN字符串
-        Dim path = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Application.StartupPath & "./db.mdb;Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
+        Dim path = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Application.StartupPath & "/db.mdb;Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
         Return path
     End Function
     ''' <summary>

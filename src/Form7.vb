@@ -52,6 +52,6 @@ Public Class Form7
         Return mKey
     End Function
     Public Function DB_CnStr() As String
-        Return "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Application.StartupPath & "./db.mdb;Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
+        Return "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Application.StartupPath & "/db.mdb;Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
     End Function
 End Class
