@@ -190,6 +190,12 @@ Public Class Form6Tests
         Dim Messages = Modal(AddressOf F6.Button9.PerformClick, Pick(Application.StartupPath & "/data/nosheet1.xls"))
         Assert.Contains("the spreadsheet name must be Sheet1", Messages(0))
         Assert.Equal(Rows, F6.HM12.Text)
+        ' So does a file that no Excel version opens.
+        Dim NoWorkbook = Path.Combine(TempFolder(), "list.xls")
+        File.WriteAllText(NoWorkbook, "1, Li")
+        Messages = Modal(AddressOf F6.Button9.PerformClick, Pick(NoWorkbook))
+        Assert.Contains("Please check if the spreadsheet has been opened by other programs", Messages(0))
+        Assert.Equal(Rows, F6.HM12.Text)
         F6.Close()
     End Sub
 
