@@ -112,7 +112,8 @@ Public Class Form6
         Dim Maxhao As String = ""
         Dim ZaoCiND As Integer = 0 '记录造成总数
         ' There is one step per number in the range, skipped ones included, so the bar ends full.
-        ProgressBar1.Maximum = Convert.ToInt32(HM2.Value) - Convert.ToInt32(HM1.Value) + 1
+        ' A range with its lower bound above its upper one is empty.
+        ProgressBar1.Maximum = Math.Max(0, Convert.ToInt32(HM2.Value) - Convert.ToInt32(HM1.Value) + 1)
         For ii = Convert.ToInt32(HM1.Value) To Convert.ToInt32(HM2.Value)
             If HM4.Checked = True Then
                 ' Skipping compares decimal text: every number whose digits contain HM5's text is
@@ -133,7 +134,7 @@ Public Class Form6
 ZaoCi:      If ProgressBar1.Value < ProgressBar1.Maximum Then ProgressBar1.Value = ProgressBar1.Value + 1
             Application.DoEvents()
         Next ii
-        HM6.Text = Microsoft.VisualBasic.Left(Maxhao, Len(Maxhao) - Len(vbCrLf)) : HM8.Text = Microsoft.VisualBasic.Left(Maxhao, Len(Maxhao) - Len(vbCrLf))
+        HM6.Text = Microsoft.VisualBasic.Left(Maxhao, Math.Max(0, Len(Maxhao) - Len(vbCrLf))) : HM8.Text = Microsoft.VisualBasic.Left(Maxhao, Math.Max(0, Len(Maxhao) - Len(vbCrLf)))
         Dim writer As New StreamWriter(Application.StartupPath & "/shuju/hao.txt", False, System.Text.Encoding.UTF8)
         writer.Write(HM6.Text) : writer.Close() : writer.Dispose()
         ' This relative path is what Button1 hands back to Form2.
@@ -185,7 +186,7 @@ ZaoCi:      If ProgressBar1.Value < ProgressBar1.Maximum Then ProgressBar1.Value
         Return sRtn
     End Function
     Private Sub B2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles B2.Click '选择
-        OpenFileDialog1.Filter = "TextDocument(*.txt)|*.txt" : OpenFileDialog1.ShowDialog()
+        OpenFileDialog1.Filter = "TextDocument(*.txt)|*.txt" : If OpenFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
         Dim path As String = Application.StartupPath
         Dim PAths As String = OpenFileDialog1.FileName
         If PAths <> "" Then
@@ -255,13 +256,13 @@ ZaoCi:      If ProgressBar1.Value < ProgressBar1.Maximum Then ProgressBar1.Value
     Private Sub B3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles B3.Click '目录按钮 
         Try
 
-            FolderBrowserDialog1.ShowDialog()
+            If FolderBrowserDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             Dim CheckColorsCurPath As String = Application.StartupPath  '当前路径
             Dim CheckColorsPath As String = FolderBrowserDialog1.SelectedPath
 
             ' A folder under the startup folder is kept relative to it, without the leading
             ' separator. For example, StartupPath D:\App with D:\App\photos gives photos.
-            If Microsoft.VisualBasic.Left(CheckColorsPath, Len(CheckColorsCurPath)) = CheckColorsCurPath Then
+            If Microsoft.VisualBasic.Left(CheckColorsPath, Len(CheckColorsCurPath) + 1) = CheckColorsCurPath & Path.DirectorySeparatorChar Then
                 CheckColorsPath = Microsoft.VisualBasic.Right(Replace(CheckColorsPath, CheckColorsCurPath, ""), Len(Replace(CheckColorsPath, CheckColorsCurPath, "")) - 1)
             End If
             ' An empty path means the dialog gave no folder. The output folder shuju/tu itself is
@@ -365,16 +366,18 @@ ZaoCi:      If ProgressBar1.Value < ProgressBar1.Maximum Then ProgressBar1.Value
                         ReDim Preserve imgname0(dirfilecount) '重新定义dirarray大小
                         If Microsoft.VisualBasic.Right(img.Name, 3) = "jpg" Or Microsoft.VisualBasic.Right(img.Name, 3) = "JPG" Or Microsoft.VisualBasic.Right(img.Name, 3) = "gif" Or Microsoft.VisualBasic.Right(img.Name, 3) = "GIF" Or Microsoft.VisualBasic.Right(img.Name, 3) = "bmp" Or Microsoft.VisualBasic.Right(img.Name, 3) = "BMP" Or Microsoft.VisualBasic.Right(img.Name, 3) = "png" Or Microsoft.VisualBasic.Right(img.Name, 3) = "PNG" Or Microsoft.VisualBasic.Right(img.Name, 4) = "jpeg" Or Microsoft.VisualBasic.Right(img.Name, 4) = "JPEG" Then
                             Try
-                                Pzz = GetMinPic(Image.FromFile(imgnam2))  'Drawing.Image
-                                ' The path after the root folder and its separator, minus the file
-                                ' name, rebuilds the subfolders under shuju/tu. For example, root
-                                ' C:\pics and C:\pics\sub\a.jpg give shuju/tu/sub\, and a
-                                ' root-level file lands in shuju/tu/ itself. HM9 must carry no
-                                ' trailing separator, or one more character is cut.
-                                Dim imgFILENAME As String = Application.StartupPath & "/shuju/tu/" & Microsoft.VisualBasic.Left(Mid(imgnam2, Len(HM9.Text) + 2), Len(Mid(imgnam2, Len(HM9.Text) + 2)) - Len(img.Name))
-                                Directory.CreateDirectory(imgFILENAME)
-                                Pzz.Save(imgFILENAME & img.Name) '小图片保存为文件路径名称命名文件
-                                Pzz.Dispose() '释放资源
+                                Using Pic As Image = Image.FromFile(imgnam2)
+                                    Pzz = GetMinPic(Pic)  'Drawing.Image
+                                    ' The path after the root folder and its separator, minus the file
+                                    ' name, rebuilds the subfolders under shuju/tu. For example, root
+                                    ' C:\pics and C:\pics\sub\a.jpg give shuju/tu/sub\, and a
+                                    ' root-level file lands in shuju/tu/ itself. HM9 must carry no
+                                    ' trailing separator, or one more character is cut.
+                                    Dim imgFILENAME As String = Application.StartupPath & "/shuju/tu/" & Microsoft.VisualBasic.Left(Mid(imgnam2, Len(HM9.Text) + 2), Len(Mid(imgnam2, Len(HM9.Text) + 2)) - Len(img.Name))
+                                    Directory.CreateDirectory(imgFILENAME)
+                                    Pzz.Save(imgFILENAME & img.Name) '小图片保存为文件路径名称命名文件
+                                    Pzz.Dispose() '释放资源
+                                End Using
                                 GC.Collect() '垃圾收集
                             Catch ex As Exception
                                 ' A failed conversion is only reported. The entry is still listed
@@ -561,7 +564,7 @@ ZaoCi:      If ProgressBar1.Value < ProgressBar1.Maximum Then ProgressBar1.Value
                 ProgressBar1.Value = ProgressBar1.Value + 1
                 Application.DoEvents()
             Next
-            HM8.Text = Microsoft.VisualBasic.Left(ChouJiangHaoMaStr, Len(ChouJiangHaoMaStr) - Len(vbCrLf))
+            HM8.Text = Microsoft.VisualBasic.Left(ChouJiangHaoMaStr, Math.Max(0, Len(ChouJiangHaoMaStr) - Len(vbCrLf)))
             Dim writer As New StreamWriter(Application.StartupPath & "/shuju/hao.txt", False, System.Text.Encoding.UTF8)
             writer.Write(HM8.Text) : writer.Close() : writer.Dispose()
             HM7.Text = "shuju/hao.txt" : Panel1.Visible = False : MsgBox("Congratulations, a total of successful import" & CStr(UBound(ChouJiangHaoMaArr) + 1) & "") '重新导入数据
@@ -605,7 +608,7 @@ ZaoCi:      If ProgressBar1.Value < ProgressBar1.Maximum Then ProgressBar1.Value
                 ChouJiangHaoMaStr = ChouJiangHaoMaStr & ChouJiangHaoMaArr(a00) & vbCrLf
                 Sum = Sum + 1
             Next
-            HM8.Text = Microsoft.VisualBasic.Left(ChouJiangHaoMaStr, Len(ChouJiangHaoMaStr) - Len(vbCrLf))
+            HM8.Text = Microsoft.VisualBasic.Left(ChouJiangHaoMaStr, Math.Max(0, Len(ChouJiangHaoMaStr) - Len(vbCrLf)))
             HM12.Text = HM8.Text
             Dim writer As New StreamWriter(Application.StartupPath & "/shuju/hao.txt", False, System.Text.Encoding.UTF8)
             writer.Write(HM12.Text) : writer.Close() : writer.Dispose()
@@ -666,7 +669,7 @@ ZaoCi:      If ProgressBar1.Value < ProgressBar1.Maximum Then ProgressBar1.Value
     End Sub
     Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button9.Click '选择
         Try
-            OpenFileDialog1.Filter = "Microsoft Excel files(*.xls)|*.xls" : OpenFileDialog1.ShowDialog()
+            OpenFileDialog1.Filter = "Microsoft Excel files(*.xls)|*.xls" : If OpenFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             Dim path As String = Application.StartupPath
             Dim PAths As String = OpenFileDialog1.FileName
             ' Ban reads AllUrl, so it must be set before Ban runs.
@@ -677,8 +680,9 @@ ZaoCi:      If ProgressBar1.Value < ProgressBar1.Maximum Then ProgressBar1.Value
                 Button1.Enabled = False : Button2.Enabled = False
                 ' Order matters here. Ban fills the hidden grid from AllUrl. WriteTxt turns the
                 ' grid into padded text in shuju/hao.txt and points HM7 at that file. DaoRuExcel
-                ' then re-reads HM7, drops blank lines and writes the list again.
-                Ban() : WriteTxt(DataGridView1.RowCount, DataGridView1.ColumnCount) : DaoRuExcel() '处理excel的代码
+                ' then re-reads HM7, drops blank lines and writes the list again. When Ban can't
+                ' read the workbook, hao.txt stays as it was.
+                If Ban() Then WriteTxt(DataGridView1.RowCount, DataGridView1.ColumnCount) : DaoRuExcel() Else HM7.Text = "shuju/hao.txt" '处理excel的代码
 
 
                 Button1.Enabled = True : Button2.Enabled = True '开放按钮
@@ -690,9 +694,9 @@ ZaoCi:      If ProgressBar1.Value < ProgressBar1.Maximum Then ProgressBar1.Value
     End Sub
 
     ''' <summary>
-    ''' Loads Sheet1 of the workbook at AllUrl into the hidden grid.
+    ''' Loads Sheet1 of the workbook at AllUrl into the hidden grid, and tells whether it could.
     ''' </summary>
-    Public Sub Ban()
+    Public Function Ban() As Boolean
         Dim ConnectionString As ADODB.Connection = New ADODB.ConnectionClass()
         Dim Adapter As OleDbDataAdapter
         Dim Ds As DataSet
@@ -733,7 +737,7 @@ ZaoCi:      If ProgressBar1.Value < ProgressBar1.Maximum Then ProgressBar1.Value
                                     ' If no version opens, the message is shown and the grid keeps
                                     ' its previous contents.
                                     Panel1.Visible = False : MsgBox(ex96.Message + vbCrLf + "Please check if the spreadsheet has been opened by other programs, if open, please close the" & vbCrLf & vbCrLf & LianXi)
-                                    Exit Sub
+                                    Return False
                                 End Try
                             End Try
                         End Try
@@ -748,7 +752,7 @@ ZaoCi:      If ProgressBar1.Value < ProgressBar1.Maximum Then ProgressBar1.Value
             Myrs.Open(sql, ConnectionString, 3, 1)
         Catch ex As Exception
             Panel1.Visible = False : MsgBox(ex.Message + vbCrLf + "1, please check the spreadsheet name must be Sheet1" + vbCrLf + "2, please check whether the spreadsheet has been opened by other programs, if open, please close" & vbCrLf & vbCrLf & LianXi)
-            Exit Sub
+            Return False
         End Try
         Adapter = New OleDbDataAdapter
         Ds = New DataSet
@@ -757,8 +761,8 @@ ZaoCi:      If ProgressBar1.Value < ProgressBar1.Maximum Then ProgressBar1.Value
         DataGridView1.DataSource = Ds.Tables(0) '呈现到网格中 
         ConnectionString.Close() '最后一别忘了关掉啊 
         ConnectionString = Nothing
-
-    End Sub
+        Return True
+    End Function
     ''' <summary>
     ''' This gives display width: a character with a code above 256, such as a Chinese character,
     ''' counts 2, and others count 1. For example, a张 gives 3.

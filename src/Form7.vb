@@ -16,18 +16,21 @@ Public Class Form7
         Dim SqlStr As String
         Cnn.ConnectionString = DB_CnStr()
         Cnn.Open()
-        SqlObj = New OleDbCommand
-        If LTit.Text = "LoginSettings" Then
-            SqlStr = "update qnbase set [q154]=? where [q0]=1"
-        Else
-            SqlStr = "update qnbase set [q18]=? where [q0]=1"
-        End If
+        Try
+            SqlObj = New OleDbCommand
+            If LTit.Text = "LoginSettings" Then
+                SqlStr = "update qnbase set [q154]=? where [q0]=1"
+            Else
+                SqlStr = "update qnbase set [q18]=? where [q0]=1"
+            End If
 
-        SqlObj = New OleDbCommand(SqlStr, Cnn)
-        SqlObj.Parameters.AddWithValue("?", T18a.Text)
-        SqlObj.ExecuteNonQuery()
-        MsgBox("Congratulations, modify the password successfully.")
-        Cnn.Close()
+            SqlObj = New OleDbCommand(SqlStr, Cnn)
+            SqlObj.Parameters.AddWithValue("?", T18a.Text)
+            SqlObj.ExecuteNonQuery()
+            MsgBox("Congratulations, modify the password successfully.")
+        Finally
+            Cnn.Close()
+        End Try
         Cnn = Nothing
         Close()
     End Sub
@@ -38,16 +41,19 @@ Public Class Form7
         Dim SDataReader As OleDbDataReader
         Cnn.ConnectionString = DB_CnStr()
         Cnn.Open()
-        SqlObj = New OleDbCommand("select * from qnbase where Q18=?", Cnn)
-        SqlObj.Parameters.AddWithValue("?", mKey)
-        SDataReader = SqlObj.ExecuteReader()
-        If SDataReader.Read() Then
-            mKey = 0
-        Else
-            mKey = 1
-        End If
-        SDataReader.Close()
-        Cnn.Close()
+        Try
+            SqlObj = New OleDbCommand("select * from qnbase where Q18=?", Cnn)
+            SqlObj.Parameters.AddWithValue("?", mKey)
+            SDataReader = SqlObj.ExecuteReader()
+            If SDataReader.Read() Then
+                mKey = 0
+            Else
+                mKey = 1
+            End If
+            SDataReader.Close()
+        Finally
+            Cnn.Close()
+        End Try
         Cnn = Nothing
         Return mKey
     End Function

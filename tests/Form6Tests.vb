@@ -67,6 +67,12 @@ Public Class Form6Tests
         Assert.Contains("018", Got)
         Assert.Equal(F6.HM6.Text, F6.HM8.Text)
         Assert.Equal(F6.HM6.Text, HaoTxt())
+        ' A range with nothing in it, upside down or all skipped, gives an empty list.
+        F6.HM1.Value = 4
+        Assert.Equal({"Congratulations, successful generation0"}, Generate(F6, 4))
+        Assert.Equal({"Congratulations, successful generation0"}, Generate(F6, 2))
+        Assert.Equal("", F6.HM6.Text)
+        Assert.True(F6.Button1.Enabled)
         F6.Close()
     End Sub
 
@@ -105,6 +111,10 @@ Public Class Form6Tests
         Assert.Equal("张三" & vbCrLf & "李四", F6.HM8.Text)
         Assert.Equal(F6.HM8.Text, HaoTxt())
         Assert.Equal("shuju/hao.txt", F6.HM7.Text)
+        ' Cancelling the dialog later imports nothing.
+        Assert.Empty(Modal(AddressOf F6.B2.PerformClick, AddressOf Cancel))
+        File.WriteAllText(Txt, "")
+        Assert.Equal({"Congratulations, a total of successful import0"}, Modal(AddressOf F6.B2.PerformClick, Pick(Txt)))
         F6.Close()
     End Sub
 
@@ -176,6 +186,14 @@ Public Class Form6Tests
         Dim Names = Application.StartupPath & "/data/names.xls"
         Dim F6 = OpenForm6()
         F6.TabControl1.SelectedIndex = 2
+        ' A failed import leaves hao.txt as it was and gives the buttons back.
+        File.WriteAllText(Shuju("hao.txt"), "x")
+        Modal(AddressOf F6.Button9.PerformClick, Pick(Application.StartupPath & "/data/nosheet1.xls"))
+        Assert.Equal("x", HaoTxt())
+        Assert.True(F6.Button1.Enabled)
+        ' A sheet with no rows gives an empty list.
+        Assert.Equal({"Congratulations, a total of successful import0"}, Modal(AddressOf F6.Button9.PerformClick, Pick(Application.StartupPath & "/data/headonly.xls")))
+        Assert.True(F6.Button1.Enabled)
         Assert.Equal({"Congratulations, a total of successful import4"}, Modal(AddressOf F6.Button9.PerformClick, Pick(Names)))
         Dim Rows = "1  Li  " & vbCrLf & "2  张三" & vbCrLf & "1  Li  " & vbCrLf & "3  Wang"
         Assert.Equal(Rows, F6.HM12.Text)
@@ -186,10 +204,15 @@ Public Class Form6Tests
         Modal(AddressOf F6.Button9.PerformClick, Pick(Names))
         Rows = "No Name" & vbCrLf & "1 Li  " & vbCrLf & "2 张三" & vbCrLf & "1 Li  " & vbCrLf & "3 Wang"
         Assert.Equal(Rows, F6.HM12.Text)
-        ' A workbook without Sheet1 gets Ban's message, and the list stays as it was.
+        ' Cancelling the dialog imports nothing.
+        Assert.Empty(Modal(AddressOf F6.Button9.PerformClick, AddressOf Cancel))
+        ' A workbook without Sheet1 gets Ban's message alone, and the list stays as it was.
+        F6.Button8.PerformClick()
+        Rows = HaoTxt()
         Dim Messages = Modal(AddressOf F6.Button9.PerformClick, Pick(Application.StartupPath & "/data/nosheet1.xls"))
-        Assert.Contains("the spreadsheet name must be Sheet1", Messages(0))
+        Assert.Contains("the spreadsheet name must be Sheet1", Assert.Single(Messages))
         Assert.Equal(Rows, F6.HM12.Text)
+        Assert.Equal(Rows, HaoTxt())
         ' So does a file that no Excel version opens.
         Dim NoWorkbook = Path.Combine(TempFolder(), "list.xls")
         File.WriteAllText(NoWorkbook, "1, Li")

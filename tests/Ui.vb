@@ -92,6 +92,11 @@ Module Ui
                End Sub
     End Function
 
+    ' Answers a file dialog with Cancel.
+    Sub Cancel(ByVal F As Form)
+        F.Controls.OfType(Of Button).First(Function(B) B.Text = "Cancel").PerformClick()
+    End Sub
+
     Sub AssertShuffled(ByVal Before As String, ByVal After As String)
         Assert.NotEqual(Before, After)
         Assert.Equal(Lines(Before).OrderBy(Function(L) L), Lines(After).OrderBy(Function(L) L))
