@@ -134,7 +134,7 @@ Public Class Form6
 ZaoCi:      If ProgressBar1.Value < ProgressBar1.Maximum Then ProgressBar1.Value = ProgressBar1.Value + 1
             Application.DoEvents()
         Next ii
-        HM6.Text = Microsoft.VisualBasic.Left(Maxhao, Math.Max(0, Len(Maxhao) - Len(vbCrLf))) : HM8.Text = Microsoft.VisualBasic.Left(Maxhao, Math.Max(0, Len(Maxhao) - Len(vbCrLf)))
+        HM6.Text = Microsoft.VisualBasic.Left(Maxhao, Math.Max(0, Len(Maxhao) - Len(vbCrLf))) : HM8.Text = HM6.Text
         Dim writer As New StreamWriter(Application.StartupPath & "/shuju/hao.txt", False, System.Text.Encoding.UTF8)
         writer.Write(HM6.Text) : writer.Close() : writer.Dispose()
         ' This relative path is what Button1 hands back to Form2.
