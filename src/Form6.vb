@@ -293,13 +293,11 @@ ZaoCi:      If ProgressBar1.Value < ProgressBar1.Maximum Then ProgressBar1.Value
         If MaxPic.Height > (Int_SmallSize) Or MaxPic.Width > Int_SmallSize Then
             Dim MinHeight, MinWidth As Integer
             If MaxPic.Height > MaxPic.Width Then
-                ' The literal 500 here and below matches Int_SmallSize, and all three must change
-                ' together.
-                MinWidth = MaxPic.Width / (MaxPic.Height / 500)
+                MinWidth = MaxPic.Width / (MaxPic.Height / Int_SmallSize)
                 MinHeight = Int_SmallSize
             Else
                 MinWidth = Int_SmallSize
-                MinHeight = MaxPic.Height / (MaxPic.Width / 500)
+                MinHeight = MaxPic.Height / (MaxPic.Width / Int_SmallSize)
             End If
             Dim SmallImg As Bitmap
             SmallImg = New Bitmap(MaxPic, New Size(MinWidth, MinHeight))
