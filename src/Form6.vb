@@ -187,7 +187,6 @@ ZaoCi:      If ProgressBar1.Value < ProgressBar1.Maximum Then ProgressBar1.Value
     End Function
     Private Sub B2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles B2.Click '选择
         OpenFileDialog1.Filter = "TextDocument(*.txt)|*.txt" : If OpenFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
-        Dim path As String = Application.StartupPath
         Dim PAths As String = OpenFileDialog1.FileName
         If PAths <> "" Then
             HM7.Text = PAths : HM8.Text = My.Computer.FileSystem.ReadAllText(HM7.Text, System.Text.Encoding.GetEncoding("GB2312")) '导入TXT文本文档
@@ -449,7 +448,6 @@ ZaoCi:      If ProgressBar1.Value < ProgressBar1.Maximum Then ProgressBar1.Value
 
             End Try
             Dim kp As Integer
-            kp = UBound(ChouJiangHaoMaArr)
             ' Randomize seeds Rnd from the system timer, so each shuffle differs.
             Randomize()
             kp = UBound(ChouJiangHaoMaArr)
@@ -503,7 +501,6 @@ ZaoCi:      If ProgressBar1.Value < ProgressBar1.Maximum Then ProgressBar1.Value
 
             End Try
             Dim kp As Integer
-            kp = UBound(ChouJiangHaoMaArr)
             Randomize()
             kp = UBound(ChouJiangHaoMaArr)
             Do Until kp < 0
@@ -668,7 +665,6 @@ ZaoCi:      If ProgressBar1.Value < ProgressBar1.Maximum Then ProgressBar1.Value
     Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button9.Click '选择
         Try
             OpenFileDialog1.Filter = "Microsoft Excel files(*.xls)|*.xls" : If OpenFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
-            Dim path As String = Application.StartupPath
             Dim PAths As String = OpenFileDialog1.FileName
             ' Ban reads AllUrl, so it must be set before Ban runs.
             AllUrl = OpenFileDialog1.FileName
@@ -922,7 +918,6 @@ ZaoCi:      If ProgressBar1.Value < ProgressBar1.Maximum Then ProgressBar1.Value
 
             End Try
             Dim kp As Integer
-            kp = UBound(ChouJiangHaoMaArr)
             Randomize()
             kp = UBound(ChouJiangHaoMaArr)
             Do Until kp < 0
@@ -951,15 +946,14 @@ ZaoCi:      If ProgressBar1.Value < ProgressBar1.Maximum Then ProgressBar1.Value
     ''' The settings database db.mdb sits next to the executable and is opened through Jet 4.0.
     ''' </summary>
     Public Function DB_CnStr() As String '数据库CONN字符串
-        Dim path = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Application.StartupPath & "/db.mdb;Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
-        Return path
+        Return "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Application.StartupPath & "/db.mdb;Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
     End Function
     ''' <summary>
     ''' Each change is saved at once, with one connection per change.
     ''' </summary>
     Private Sub HM1_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HM1.ValueChanged '保存最大数
         Dim dbcnn As New OleDbConnection
-        Dim dbcmd As New OleDbCommand
+        Dim dbcmd As OleDbCommand
         Dim sqll As String
         dbcnn.ConnectionString = DB_CnStr()
         dbcnn.Open()
@@ -972,7 +966,7 @@ ZaoCi:      If ProgressBar1.Value < ProgressBar1.Maximum Then ProgressBar1.Value
     End Sub
     Private Sub HM2_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HM2.ValueChanged '保存最最大数
         Dim dbcnn As New OleDbConnection
-        Dim dbcmd As New OleDbCommand
+        Dim dbcmd As OleDbCommand
         Dim sqll As String
         dbcnn.ConnectionString = DB_CnStr()
         dbcnn.Open()
@@ -986,7 +980,7 @@ ZaoCi:      If ProgressBar1.Value < ProgressBar1.Maximum Then ProgressBar1.Value
     End Sub
     Private Sub HM3_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HM3.ValueChanged '保存位数
         Dim dbcnn As New OleDbConnection
-        Dim dbcmd As New OleDbCommand
+        Dim dbcmd As OleDbCommand
         Dim sqll As String
         dbcnn.ConnectionString = DB_CnStr()
         dbcnn.Open()
@@ -1000,7 +994,7 @@ ZaoCi:      If ProgressBar1.Value < ProgressBar1.Maximum Then ProgressBar1.Value
     End Sub
     Private Sub HM5_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HM5.ValueChanged '除去数
         Dim dbcnn As New OleDbConnection
-        Dim dbcmd As New OleDbCommand
+        Dim dbcmd As OleDbCommand
         Dim sqll As String
         dbcnn.ConnectionString = DB_CnStr()
         dbcnn.Open()
@@ -1014,7 +1008,7 @@ ZaoCi:      If ProgressBar1.Value < ProgressBar1.Maximum Then ProgressBar1.Value
     End Sub
     Private Sub HM4_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HM4.CheckedChanged '去除开关
         Dim dbcnn As New OleDbConnection
-        Dim dbcmd As New OleDbCommand
+        Dim dbcmd As OleDbCommand
         Dim sqll, vaa As String
         ' This is the inverted code: "0" when checked and "1" when not, matching Form6_Load.
         If HM4.Checked = True Then

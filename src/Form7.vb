@@ -17,7 +17,6 @@ Public Class Form7
         Cnn.ConnectionString = DB_CnStr()
         Cnn.Open()
         Try
-            SqlObj = New OleDbCommand
             If LTit.Text = "LoginSettings" Then
                 SqlStr = "update qnbase set [q154]=? where [q0]=1"
             Else
