@@ -313,7 +313,6 @@ ZaoCi:      If ProgressBar1.Value < ProgressBar1.Maximum Then ProgressBar1.Value
         HM10.Text = "" '清空TEXT
         Dim Imgstr As String '用于保存新生成目录的形成字符串
         Dim ImgstrMin As String '图片名称列表
-        Dim dirlist() As String
         Dim imgname(), imgname0() As String
         Imgstr = ""
         ImgstrMin = ""
