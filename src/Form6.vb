@@ -690,7 +690,7 @@ ZaoCi:      If ProgressBar1.Value < ProgressBar1.Maximum Then ProgressBar1.Value
     ''' Loads Sheet1 of the workbook at AllUrl into the hidden grid, and tells whether it could.
     ''' </summary>
     Public Function Ban() As Boolean
-        Dim ConnectionString As ADODB.Connection = New ADODB.ConnectionClass()
+        Dim ExcelCnn As ADODB.Connection = New ADODB.ConnectionClass()
         Dim Adapter As OleDbDataAdapter
         Dim Ds As DataSet
         Dim Myrs As ADODB.Recordset = New ADODB.RecordsetClass()
@@ -700,32 +700,32 @@ ZaoCi:      If ProgressBar1.Value < ProgressBar1.Maximum Then ProgressBar1.Value
             ' Each failed open falls through to the next Excel version string, and the first one
             ' that opens is kept. HDR=Yes takes the first row as column names, and IMEX=1 reads
             ' mixed columns as text.
-            ConnectionString.ConnectionString = " Provider = Microsoft.Jet.OLEDB.4.0 ; Data Source =" + AllUrl + ";Extended Properties='Excel 12.0; HDR=Yes; IMEX=1'"
-            ConnectionString.Open()
+            ExcelCnn.ConnectionString = " Provider = Microsoft.Jet.OLEDB.4.0 ; Data Source =" + AllUrl + ";Extended Properties='Excel 12.0; HDR=Yes; IMEX=1'"
+            ExcelCnn.Open()
         Catch ex As Exception
             Try
-                ConnectionString.ConnectionString = " Provider = Microsoft.Jet.OLEDB.4.0 ; Data Source =" + AllUrl + ";Extended Properties='Excel 8.0;HDR=YES;IMEX=1'"
-                ConnectionString.Open()
+                ExcelCnn.ConnectionString = " Provider = Microsoft.Jet.OLEDB.4.0 ; Data Source =" + AllUrl + ";Extended Properties='Excel 8.0;HDR=YES;IMEX=1'"
+                ExcelCnn.Open()
             Catch ex0 As Exception
                 Try
-                    ConnectionString.ConnectionString = " Provider = Microsoft.Jet.OLEDB.4.0 ; Data Source =" + AllUrl + ";Extended Properties='Excel 5.0;HDR=YES;IMEX=1'"
-                    ConnectionString.Open()
+                    ExcelCnn.ConnectionString = " Provider = Microsoft.Jet.OLEDB.4.0 ; Data Source =" + AllUrl + ";Extended Properties='Excel 5.0;HDR=YES;IMEX=1'"
+                    ExcelCnn.Open()
                 Catch ex99 As Exception
                     Try
-                        ConnectionString.ConnectionString = " Provider = Microsoft.Jet.OLEDB.4.0 ; Data Source =" + AllUrl + ";Extended Properties='EXCEL 4.0;HDR=YES;IMEX=1'"
-                        ConnectionString.Open()
+                        ExcelCnn.ConnectionString = " Provider = Microsoft.Jet.OLEDB.4.0 ; Data Source =" + AllUrl + ";Extended Properties='EXCEL 4.0;HDR=YES;IMEX=1'"
+                        ExcelCnn.Open()
                     Catch ex98 As Exception
                         Try
-                            ConnectionString.ConnectionString = " Provider = Microsoft.Jet.OLEDB.4.0 ; Data Source =" + AllUrl + ";Extended Properties='Excel 3.0;HDR=YES;IMEX=1'"
-                            ConnectionString.Open()
+                            ExcelCnn.ConnectionString = " Provider = Microsoft.Jet.OLEDB.4.0 ; Data Source =" + AllUrl + ";Extended Properties='Excel 3.0;HDR=YES;IMEX=1'"
+                            ExcelCnn.Open()
                         Catch me09 As Exception
                             Try
-                                ConnectionString.ConnectionString = " Provider = Microsoft.Jet.OLEDB.4.0 ; Data Source =" + AllUrl + ";Extended Properties='Excel 2.1;HDR=YES;IMEX=1'"
-                                ConnectionString.Open()
+                                ExcelCnn.ConnectionString = " Provider = Microsoft.Jet.OLEDB.4.0 ; Data Source =" + AllUrl + ";Extended Properties='Excel 2.1;HDR=YES;IMEX=1'"
+                                ExcelCnn.Open()
                             Catch ex97 As Exception
                                 Try
-                                    ConnectionString.ConnectionString = " Provider = Microsoft.Jet.OLEDB.4.0 ; Data Source =" + AllUrl + ";Extended Properties='Excel 1.0;HDR=YES;IMEX=1'"
-                                    ConnectionString.Open()
+                                    ExcelCnn.ConnectionString = " Provider = Microsoft.Jet.OLEDB.4.0 ; Data Source =" + AllUrl + ";Extended Properties='Excel 1.0;HDR=YES;IMEX=1'"
+                                    ExcelCnn.Open()
                                 Catch ex96 As Exception
                                     ' If no version opens, the message is shown and the grid keeps
                                     ' its previous contents.
@@ -742,7 +742,7 @@ ZaoCi:      If ProgressBar1.Value < ProgressBar1.Maximum Then ProgressBar1.Value
             ' The worksheet must be named Sheet1.
             sql = "Select * from [Sheet1$]"
             ' 3 and 1 are ADO's adOpenStatic and adLockReadOnly.
-            Myrs.Open(sql, ConnectionString, 3, 1)
+            Myrs.Open(sql, ExcelCnn, 3, 1)
         Catch ex As Exception
             Panel1.Visible = False : MsgBox(ex.Message + vbCrLf + "1, please check the spreadsheet name must be Sheet1" + vbCrLf + "2, please check whether the spreadsheet has been opened by other programs, if open, please close" & vbCrLf & vbCrLf & LianXi)
             Return False
@@ -752,8 +752,8 @@ ZaoCi:      If ProgressBar1.Value < ProgressBar1.Maximum Then ProgressBar1.Value
         ' The ADO recordset is copied into a DataSet so the grid can bind to an ADO.NET table.
         Adapter.Fill(Ds, Myrs, 1) '从ADO到ADO.net 
         DataGridView1.DataSource = Ds.Tables(0) '呈现到网格中 
-        ConnectionString.Close() '最后一别忘了关掉啊 
-        ConnectionString = Nothing
+        ExcelCnn.Close() '最后一别忘了关掉啊 
+        ExcelCnn = Nothing
         Return True
     End Function
     ''' <summary>
