@@ -256,19 +256,19 @@ ZaoCi:      If ProgressBar1.Value < ProgressBar1.Maximum Then ProgressBar1.Value
         Try
 
             If FolderBrowserDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
-            Dim CheckColorsCurPath As String = Application.StartupPath  '当前路径
-            Dim CheckColorsPath As String = FolderBrowserDialog1.SelectedPath
+            Dim CurPath As String = Application.StartupPath  '当前路径
+            Dim ImgPath As String = FolderBrowserDialog1.SelectedPath
 
             ' A folder under the startup folder is kept relative to it, without the leading
             ' separator. For example, StartupPath D:\App with D:\App\photos gives photos.
-            If Microsoft.VisualBasic.Left(CheckColorsPath, Len(CheckColorsCurPath) + 1) = CheckColorsCurPath & Path.DirectorySeparatorChar Then
-                CheckColorsPath = Microsoft.VisualBasic.Right(Replace(CheckColorsPath, CheckColorsCurPath, ""), Len(Replace(CheckColorsPath, CheckColorsCurPath, "")) - 1)
+            If Microsoft.VisualBasic.Left(ImgPath, Len(CurPath) + 1) = CurPath & Path.DirectorySeparatorChar Then
+                ImgPath = Microsoft.VisualBasic.Right(Replace(ImgPath, CurPath, ""), Len(Replace(ImgPath, CurPath, "")) - 1)
             End If
             ' An empty path means the dialog gave no folder. The output folder shuju/tu itself is
             ' refused, because it is sent to the Recycle Bin below before any picture is read.
-            If Not (CheckColorsPath = "") And Not (CheckColorsPath = "/shuju/tu/") And Not (CheckColorsPath = "shuju/tu/") And Not (CheckColorsPath = "shuju/tu") And Not (CheckColorsPath = "shuju\tu") Then
+            If Not (ImgPath = "") And Not (ImgPath = "/shuju/tu/") And Not (ImgPath = "shuju/tu/") And Not (ImgPath = "shuju/tu") And Not (ImgPath = "shuju\tu") Then
 
-                HM9.Text = CheckColorsPath
+                HM9.Text = ImgPath
 
                 Try
                     ' The output folder is emptied first so that thumbnails from an earlier import
