@@ -8,7 +8,7 @@ Public Class Form6
     Dim LianXi As String ' 联系方式
     Dim AllUrl As String '全路径变量
     Const Int_SmallSize = 500  '定义小图片的大小
-    Dim Pzz As Image
+    Dim MinPic As Image
     Private Sub Form6_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         LianXi = "Tel: 86-13000000000(WeChat) Telephone: 86-0000-00000000  Website:www.prizetool.example  QQ:1000000000 Skype:support@prizetool.example"
         ' The designer puts Panel1 below the 312-pixel client area. It is moved over the tabs here
@@ -363,7 +363,7 @@ ZaoCi:      If ProgressBar1.Value < ProgressBar1.Maximum Then ProgressBar1.Value
                         If Microsoft.VisualBasic.Right(img.Name, 3) = "jpg" Or Microsoft.VisualBasic.Right(img.Name, 3) = "JPG" Or Microsoft.VisualBasic.Right(img.Name, 3) = "gif" Or Microsoft.VisualBasic.Right(img.Name, 3) = "GIF" Or Microsoft.VisualBasic.Right(img.Name, 3) = "bmp" Or Microsoft.VisualBasic.Right(img.Name, 3) = "BMP" Or Microsoft.VisualBasic.Right(img.Name, 3) = "png" Or Microsoft.VisualBasic.Right(img.Name, 3) = "PNG" Or Microsoft.VisualBasic.Right(img.Name, 4) = "jpeg" Or Microsoft.VisualBasic.Right(img.Name, 4) = "JPEG" Then
                             Try
                                 Using Pic As Image = Image.FromFile(imgnam2)
-                                    Pzz = GetMinPic(Pic)  'Drawing.Image
+                                    MinPic = GetMinPic(Pic)  'Drawing.Image
                                     ' The path after the root folder and its separator, minus the file
                                     ' name, rebuilds the subfolders under shuju/tu. For example, root
                                     ' C:\pics and C:\pics\sub\a.jpg give shuju/tu/sub\, and a
@@ -371,8 +371,8 @@ ZaoCi:      If ProgressBar1.Value < ProgressBar1.Maximum Then ProgressBar1.Value
                                     ' trailing separator, or one more character is cut.
                                     Dim imgFILENAME As String = Application.StartupPath & "/shuju/tu/" & Microsoft.VisualBasic.Left(Mid(imgnam2, Len(HM9.Text) + 2), Len(Mid(imgnam2, Len(HM9.Text) + 2)) - Len(img.Name))
                                     Directory.CreateDirectory(imgFILENAME)
-                                    Pzz.Save(imgFILENAME & img.Name) '小图片保存为文件路径名称命名文件
-                                    Pzz.Dispose() '释放资源
+                                    MinPic.Save(imgFILENAME & img.Name) '小图片保存为文件路径名称命名文件
+                                    MinPic.Dispose() '释放资源
                                 End Using
                                 GC.Collect() '垃圾收集
                             Catch ex As Exception
