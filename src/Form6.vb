@@ -467,7 +467,7 @@ ZaoCi:      If ProgressBar1.Value < ProgressBar1.Maximum Then ProgressBar1.Value
                 ChouJiangHaoMaStr = ChouJiangHaoMaStr & ChouJiangHaoMaArr(a00) & vbCrLf
             Next
             HM6.Text = Microsoft.VisualBasic.Left(ChouJiangHaoMaStr, Len(ChouJiangHaoMaStr) - Len(vbCrLf))
-            HM8.Text = Microsoft.VisualBasic.Left(ChouJiangHaoMaStr, Len(ChouJiangHaoMaStr) - Len(vbCrLf))
+            HM8.Text = HM6.Text
             Dim writer As New StreamWriter(Application.StartupPath & "/shuju/hao.txt", False, System.Text.Encoding.UTF8)
             writer.Write(HM6.Text) : writer.Close() : writer.Dispose()
             HM7.Text = "shuju/hao.txt"
