@@ -35,9 +35,6 @@ Namespace Global.System.Data.OleDb
         Private ReadOnly CommandText As String
         Private ReadOnly Connection As OleDbConnection
 
-        Public Sub New()
-        End Sub
-
         Public Sub New(ByVal cmdText As String, ByVal connection As OleDbConnection)
             CommandText = cmdText
             Me.Connection = connection
