@@ -186,11 +186,6 @@ Public Class Form6Tests
         Dim Names = Application.StartupPath & "/data/names.xls"
         Dim F6 = OpenForm6()
         F6.TabControl1.SelectedIndex = 2
-        ' A failed import leaves hao.txt as it was and gives the buttons back.
-        File.WriteAllText(Shuju("hao.txt"), "x")
-        Modal(AddressOf F6.Button9.PerformClick, Pick(Application.StartupPath & "/data/nosheet1.xls"))
-        Assert.Equal("x", HaoTxt())
-        Assert.True(F6.Button1.Enabled)
         ' A sheet with no rows gives an empty list.
         Assert.Equal({"Congratulations, a total of successful import0"}, Modal(AddressOf F6.Button9.PerformClick, Pick(Application.StartupPath & "/data/headonly.xls")))
         Assert.True(F6.Button1.Enabled)
@@ -206,13 +201,15 @@ Public Class Form6Tests
         Assert.Equal(Rows, F6.HM12.Text)
         ' Cancelling the dialog imports nothing.
         Assert.Empty(Modal(AddressOf F6.Button9.PerformClick, AddressOf Cancel))
-        ' A workbook without Sheet1 gets Ban's message alone, and the list stays as it was.
+        ' A workbook without Sheet1 gets Ban's message alone, the list stays as it was, and the
+        ' buttons come back.
         F6.Button8.PerformClick()
         Rows = HaoTxt()
         Dim Messages = Modal(AddressOf F6.Button9.PerformClick, Pick(Application.StartupPath & "/data/nosheet1.xls"))
         Assert.Contains("the spreadsheet name must be Sheet1", Assert.Single(Messages))
         Assert.Equal(Rows, F6.HM12.Text)
         Assert.Equal(Rows, HaoTxt())
+        Assert.True(F6.Button1.Enabled)
         ' So does a file that no Excel version opens.
         Dim NoWorkbook = Path.Combine(TempFolder(), "list.xls")
         File.WriteAllText(NoWorkbook, "1, Li")
