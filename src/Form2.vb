@@ -3,17 +3,20 @@ Public Class Form2
     ''' Form6 reads T3, T119a and T119b of this default instance and writes them back.
     ''' </summary>
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Dim F6 As New Form6
-        F6.ShowDialog()
+        Using F6 As New Form6
+            F6.ShowDialog()
+        End Using
     End Sub
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        Dim F7 As New Form7
-        F7.ShowDialog()
+        Using F7 As New Form7
+            F7.ShowDialog()
+        End Using
     End Sub
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         ' Form7 saves to q154 instead of q18 when LTit reads LoginSettings.
-        Dim F7 As New Form7
-        F7.LTit.Text = "LoginSettings"
-        F7.ShowDialog()
+        Using F7 As New Form7
+            F7.LTit.Text = "LoginSettings"
+            F7.ShowDialog()
+        End Using
     End Sub
 End Class

@@ -12,6 +12,7 @@ Public Class Form2Tests
         Modal(AddressOf MainWindow.Button2.PerformClick, AddressOf Opened.Add)
         Modal(AddressOf MainWindow.Button3.PerformClick, AddressOf Opened.Add)
         MainWindow.Close()
+        Assert.All(Opened, Sub(F) Assert.True(F.IsDisposed))
         Dim F6 = Assert.IsType(Of Form6)(Opened(0))
         Assert.Equal(1, F6.TabControl1.SelectedIndex)
         Assert.Equal("shuju/hao.txt", F6.HM7.Text)
